@@ -71,7 +71,7 @@ Module ServerAdmin
         If frmWanAdmin.txtPassword.Text <> "" Then
             params = params & " -P " & frmWanAdmin.txtPassword.Text
         End If
-        params = params & " " & args & """"
+        params = params & " " & args
 
         'Run the command
         deleteFile(outputFile)
