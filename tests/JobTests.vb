@@ -35,6 +35,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub StartReadsTheOptionsAndExitSavesThem()
+        ' A first load sets the paths of both options files.
         Dim form As frmWanAdmin = dbsadmin.My.MyProject.Forms.frmWanAdmin
         form.Show()
         form.Close()

@@ -18,16 +18,15 @@ Module dbadmin
 
         Do While i < args.Length
             Select Case args(i)
-                Case "-o", "-d", "-P"
-                    If args(i) = "-o" Then outputFile = args(i + 1)
-                    If args(i) = "-d" Then location = args(i + 1)
-                    If args(i) = "-P" Then password = args(i + 1)
-                    i += 2
+                Case "-o" : outputFile = args(i + 1)
+                Case "-d" : location = args(i + 1)
+                Case "-P" : password = args(i + 1)
                 Case Else
                     command = args(i)
                     value = String.Join(" ", args, i + 1, args.Length - i - 1)
                     Exit Do
             End Select
+            i += 2
         Loop
 
         Using output As New IO.StreamWriter(outputFile)
