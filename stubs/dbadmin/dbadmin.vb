@@ -36,7 +36,7 @@ Module dbadmin
 
     Private Sub Run(ByVal output As IO.TextWriter, ByVal location As String, ByVal password As String, ByVal command As String, ByVal value As String)
         Dim serverFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, location & ".txt")
-        If location = "" OrElse Not IO.File.Exists(serverFile) Then
+        If Not IO.File.Exists(serverFile) Then
             output.WriteLine(ERR & "No database server is running at " & location & ".")
             Return
         End If
