@@ -41,6 +41,8 @@ Module ServerAdmin
             myProcess.WaitForExit()
         Catch e As Exception
             logError(e.Message)
+        Finally
+            myProcess.Dispose()
         End Try
     End Sub
 
@@ -91,17 +93,20 @@ Module ServerAdmin
         If IO.File.Exists(outputFile) Then
             filenumber = CShort(FreeFile())
             FileOpen(filenumber, outputFile, OpenMode.Input, OpenAccess.Read)
-            Do While Not EOF(filenumber) = True
-                l = LineInput(filenumber)
-                If Left(l, 3) <> "-I-" Then
-                    ' Any line without the "-I-" prefix counts as an error and marks the whole
-                    ' operation failed. The first 13 characters of every line are dropped.
-                    logError(Mid(l, 14))
-                Else
-                    processLine(Mid(l, 14))
-                End If
-            Loop
-            FileClose(filenumber)
+            Try
+                Do While Not EOF(filenumber) = True
+                    l = LineInput(filenumber)
+                    If Left(l, 3) <> "-I-" Then
+                        ' Any line without the "-I-" prefix counts as an error and marks the whole
+                        ' operation failed. The first 13 characters of every line are dropped.
+                        logError(Mid(l, 14))
+                    Else
+                        processLine(Mid(l, 14))
+                    End If
+                Loop
+            Finally
+                FileClose(filenumber)
+            End Try
         End If
 
         Select Case CurrentCommand

@@ -215,6 +215,7 @@ SaveExit:
 	
 	Private Sub lstUserFiles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstUserFiles.SelectedIndexChanged
 		If Not CheckSetup() Then Exit Sub
+		If lstUserFiles.SelectedIndex = -1 Then Exit Sub
 		
 		' Odd item data marks a user row, which only Disconnect applies to; even marks a lock row,
 		' which only Unlock applies to.

@@ -69,6 +69,8 @@ Public Class JobTests
         form.lstUserFiles.SelectedIndex = 3
         Assert.True(form.cmdUnlock.Enabled)
         Assert.False(form.cmdKill.Enabled)
+        ' A refresh that clears the list may clear the selection first, raising the event with none.
+        form.lstUserFiles.SelectedIndex = -1
         form.Close()
     End Sub
 
