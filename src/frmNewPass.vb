@@ -32,7 +32,7 @@ Friend Class frmNewPass
         'the main program.
 		args = "-p " & txtNewPass.Text
 		newPassword = txtNewPass.Text
-		CurrentCommand = 6
+		CurrentCommand = CMD_CHANGE_PASSWORD
 		SendServerCommand(args)
         ProcessResults()
         Me.Close()

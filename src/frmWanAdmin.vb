@@ -92,12 +92,12 @@ SaveExit:
 		' thread.
 		ReDim users(0)
 		ReDim locks(0)
-		CurrentCommand = 1
+		CurrentCommand = CMD_USER_LIST
 		args = "-u"
 		SendServerCommand(args)
 		ProcessResults()
 		
-		CurrentCommand = 2
+		CurrentCommand = CMD_LOCK_LIST
 		args = "-l"
 		SendServerCommand(args)
 		ProcessResults()
@@ -126,7 +126,7 @@ SaveExit:
 		lstReport.Items.Clear()
 		If lstUserFiles.SelectedIndex = -1 Then Exit Sub
 		
-		CurrentCommand = 4
+		CurrentCommand = CMD_KILL
 		' The row's item data divided by 2 gives the index into users, e.g. 7 \ 2 = 3.
 		u = VB6.GetItemData(lstUserFiles, lstUserFiles.SelectedIndex) \ 2
 		s = "-k " & users(u).thread
@@ -161,7 +161,7 @@ SaveExit:
 		If MsgBox(s, MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 		
 		lstReport.Items.Clear()
-		CurrentCommand = 5
+		CurrentCommand = CMD_SHUTDOWN
 		s = "-K"
 		
 		SendServerCommand(s)
@@ -180,7 +180,7 @@ SaveExit:
 		lstReport.Items.Clear()
 		If lstUserFiles.SelectedIndex = -1 Then Exit Sub
 		
-		CurrentCommand = 3
+		CurrentCommand = CMD_UNLOCK
 		' The row's item data divided by 2 gives the index into locks, e.g. 6 \ 2 = 3.
 		l = VB6.GetItemData(lstUserFiles, lstUserFiles.SelectedIndex) \ 2
 		s = "-U " & CStr(locks(l).thread) & ":" & locks(l).path
