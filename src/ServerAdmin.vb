@@ -91,10 +91,10 @@ Module ServerAdmin
 
         'Parse output from command
         If IO.File.Exists(outputFile) Then
-            filenumber = CShort(FreeFile())
+            filenumber = FreeFile()
             FileOpen(filenumber, outputFile, OpenMode.Input, OpenAccess.Read)
             Try
-                Do While Not EOF(filenumber) = True
+                Do While Not EOF(filenumber)
                     l = LineInput(filenumber)
                     If Left(l, 3) <> "-I-" Then
                         ' Any line without the "-I-" prefix counts as an error and marks the whole
