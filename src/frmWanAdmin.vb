@@ -84,22 +84,16 @@ SaveExit:
 	End Sub
 	
 	Sub RefreshDisplay()
-		Dim appear As Boolean
-		Dim args As String
-		
-		appear = False
 		' Users are fetched before locks because RebuildUserLocks matches each lock to a user by
 		' thread.
 		ReDim users(0)
 		ReDim locks(0)
 		CurrentCommand = CMD_USER_LIST
-		args = "-u"
-		SendServerCommand(args)
+		SendServerCommand("-u")
 		ProcessResults()
 		
 		CurrentCommand = CMD_LOCK_LIST
-		args = "-l"
-		SendServerCommand(args)
+		SendServerCommand("-l")
 		ProcessResults()
 		
 		RebuildUserLocks()
@@ -152,19 +146,18 @@ SaveExit:
 	End Sub
 	
 	Private Sub cmdShut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdShut.Click
-		Dim s As String
+		Dim msg As String
 		
 		If Not CheckSetup() Then Exit Sub
 		
-		s = "Are you absolutely sure you want to shutdown the server?"
+		msg = "Are you absolutely sure you want to shutdown the server?"
 
-		If MsgBox(s, MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+		If MsgBox(msg, MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 		
 		lstReport.Items.Clear()
 		CurrentCommand = CMD_SHUTDOWN
-		s = "-K"
 		
-		SendServerCommand(s)
+		SendServerCommand("-K")
 		ProcessResults()
 	End Sub
 	
